@@ -1,0 +1,127 @@
+Option Explicit On
+Imports System.Net
+Imports System.Runtime.CompilerServices
+
+Public Class Updater
+    Private WithEvents wc As New WebClient
+
+    Public Sub Destopshortcut()
+        Dim Desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
+        Try
+            If My.Computer.FileSystem.FileExists(Desktop & "/ManagerPanel.lnk") Then
+                My.Computer.FileSystem.DeleteFile(Desktop & "/ManagerPanel.lnk")
+            End If
+            Dim objWshShell = CreateObject("WScript.Shell")
+            Dim sh As Object
+            sh = objWshShell.CreateShortcut(Desktop & "/ManagerPanel.lnk")
+            sh.TargetPath = ("C:\ManagerPanel\ManagerPanel.exe")
+            sh.WindowStyle = 1
+            sh.Arguments = "-Update"
+            sh.IconLocation = "C:\ManagerPanel\ManagerPanel.exe,0"
+            sh.WorkingDirectory = Desktop
+            sh.Save()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+    Private Sub Updater_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
+    End Sub
+    Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click
+
+    End Sub
+    Public Function checksender() As Boolean
+        Dim StrArray() As String
+        StrArray = System.Environment.GetCommandLineArgs.ToArray
+        Dim bas As String
+
+        If StrArray.Count - 1 < 1 Then
+        Else
+            For i As Integer = 1 To StrArray.Count - 1
+                bas = StrArray(i)
+                If bas = "-SendsByProg" Then
+                    Return True
+                End If
+            Next
+        End If
+        Return False
+    End Function
+    Public Sub downloadexe()
+        Dim zipPath As String = "https://downloads.example/PCManagerPanel/master/ManagerPanel.exe"
+        Dim extractPath As String = "C:\ManagerPanel\ManagerPanel.exe"
+        wc.DownloadFileAsync(New Uri(zipPath), extractPath)
+        Threading.Thread.Sleep(3000)
+    End Sub
+    Public Function Checkinternet() As Boolean
+        Try
+            If My.Computer.Network.Ping("www.google.com", 100) = False Then
+                Return False
+            End If
+            Return True
+        Catch
+            Return False
+        End Try
+    End Function
+    Public Sub Startprogramminfolder()
+        Dim sp As New ProcessStartInfo("C:\ManagerPanel\ManagerPanel.exe")
+        sp.WindowStyle = ProcessWindowStyle.Normal
+        sp.Arguments = "-SendsByProg"
+        Process.Start(sp)
+        End
+    End Sub
+    Private Sub ProgressBar1_Click(sender As Object, e As EventArgs) Handles ProgressBar1.Click
+
+    End Sub
+    Public Async Sub Update()
+        Try
+            Dim version As String = "https://downloads.example/PCManagerPanel/master/Version"
+            Dim NeedNewVersion As Integer = wc.DownloadString(New Uri(version))
+            Dim CurrentVersion As Integer = Application.ProductVersion
+            Dim GotoUpdate As Boolean = Nothing
+            If NeedNewVersion > CurrentVersion Then
+                GotoUpdate = True
+            Else
+                GotoUpdate = False
+            End If
+            If GotoUpdate = False Then
+                Startprogramminfolder()
+            End If
+            Await Task.Run(AddressOf downloadexe)
+
+            While wc.IsBusy
+            End While
+        Catch
+            Exit Sub
+        End Try
+        Startprogramminfolder()
+
+    End Sub
+    Private Async Sub wc_DownloadProgressChanged(sender As Object, e As Net.DownloadProgressChangedEventArgs) Handles wc.DownloadProgressChanged
+        ProgressBar1.Value = e.ProgressPercentage
+        Me.Refresh()
+        Await Task.Delay(10)
+    End Sub
+    Private Async Sub Updater_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+        If checksender() = True Then
+            Me.Hide()
+            HS.Show()
+        ElseIf Application.StartupPath = "C:\ManagerPanel" Then
+            Me.Hide()
+            HS.Show()
+        ElseIf Checkinternet() = False Then
+            Me.Hide()
+            HS.Show()
+        Else
+            If My.Computer.FileSystem.FileExists("C:\ManagerPanel\ManagerPanel.exe") = False Then
+                Await Task.Run(AddressOf downloadexe)
+
+                While wc.IsBusy
+                End While
+            End If
+            If Application.StartupPath <> Environment.GetFolderPath(Environment.SpecialFolder.Desktop) Then
+                Destopshortcut()
+            End If
+            Update()
+        End If
+    End Sub
+End Class
