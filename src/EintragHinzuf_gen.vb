@@ -4,14 +4,14 @@ Imports System.Text
 Public Class EintragHinzufügen
     Private Sub EintragHinzufügen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error GoTo ErrorHandler
-        Dim di As New IO.DirectoryInfo("C:\ManagerPanel\Dir\")
+        Dim di As New IO.DirectoryInfo(HS.Root & "\Dir\")
         Dim diar1 As IO.DirectoryInfo() = di.GetDirectories()
         Dim dra As IO.DirectoryInfo
         For Each dra In diar1 'All Themen anzeigen
             Überpunkt.Items.Add(dra.Name)
         Next
         ' Only files whose extension is exactly ".ini" are offered as helper programs.
-        For Each deinBild As String In Directory.GetFiles("C:\ManagerPanel\Progs\")
+        For Each deinBild As String In Directory.GetFiles(HS.Root & "\Progs\")
             If Path.GetExtension(deinBild) = ".ini" Then
                 StartProgramm.Items.Add(Path.GetFileNameWithoutExtension(deinBild))
             End If
@@ -40,7 +40,7 @@ TryAgain:
             MsgBox("Bitte fülle alle Felder aus!", vbExclamation, "Fehler")
             Exit Sub
         End If
-        If My.Computer.FileSystem.DirectoryExists("C:\ManagerPanel\Dir\" & Überpunkt.Text) = False Then 'wenn das Überthema nicht eistiert muss es erstellt werden.
+        If My.Computer.FileSystem.DirectoryExists(HS.Root & "\Dir\" & Überpunkt.Text) = False Then 'wenn das Überthema nicht eistiert muss es erstellt werden.
             If MsgBox("Dieser Überpunkt existiert noch nicht! Willst du ihn jetzt erstellen?", vbCritical + vbYesNo + vbQuestion, "Verzeichnisfehler") = vbYes Then
                 Themaadd.Titel.Text = Überpunkt.Text
                 Themaadd.ShowDialog()
@@ -52,7 +52,7 @@ TryAgain:
         ' The duplicate check runs only when not editing. It compares file names as exact strings
         ' against the title plus ".ini".
         If (HS.Modus.Text) <> "Edit" Then 'Wenn man was verändert soll es sich doch oder?
-            Dim di As New IO.DirectoryInfo("C:\ManagerPanel\Dir\" & Überpunkt.Text)
+            Dim di As New IO.DirectoryInfo(HS.Root & "\Dir\" & Überpunkt.Text)
             Dim diar1 As IO.FileInfo() = di.GetFiles()
             Dim dra As IO.FileInfo
 
@@ -81,7 +81,7 @@ ErrorHandler:
     End Function
     Sub safeinsert()
         On Error GoTo ErrorHandler
-        Dim Path As String = "C:\ManagerPanel\Dir\" & Überpunkt.Text & "\" & Titel.Text & ".ini"
+        Dim Path As String = HS.Root & "\Dir\" & Überpunkt.Text & "\" & Titel.Text & ".ini"
         ' When editing, the old file is deleted first, so no sections from the earlier version
         ' stay in the rewritten INI.
         If HS.Modus.Text = "Edit" And My.Computer.FileSystem.FileExists(Path) = True Then ' Wenn es schon existiert
@@ -89,7 +89,7 @@ ErrorHandler:
         End If
         Dim Extprogpath As String 'Programm Bestimmung
         ' If no helper program is chosen, Extprogpath stays Nothing and is passed on that way.
-        If Not StartProgramm.Text = "" Then Extprogpath = "C:\ManagerPanel\Progs\" & StartProgramm.Text & ".ini"
+        If Not StartProgramm.Text = "" Then Extprogpath = HS.Root & "\Progs\" & StartProgramm.Text & ".ini"
         Dim kategorie As String
         If RadioButton1.Checked = True Then 'Die auswahl in eine .ini Datei schreiben
             kategorie = "weblink"

@@ -26,7 +26,7 @@ Public Class Programme
     End Sub
     Public Function Getprogramms() As List(Of String)
         Dim Progs As New List(Of String)
-        Dim files() As String = Directory.GetFiles("C:\ManagerPanel\Progs")
+        Dim files() As String = Directory.GetFiles(HS.Root & "\Progs")
         ' Only .ini files with a non-empty Pfad/Wert value count as entries.
         For Each datei As String In files
             If Path.GetExtension(datei) = ".ini" Then
@@ -131,7 +131,7 @@ Public Class Programme
         ' The entry is keyed by file name only, so "D:\x\tool.exe" becomes
         ' "C:\ManagerPanel\Progs\tool.ini". A second tool.exe from another folder is then rejected
         ' as a duplicate.
-        Dim Ziel As String = "C:\ManagerPanel\Progs\" & Name & ".ini"
+        Dim Ziel As String = HS.Root & "\Progs\" & Name & ".ini"
         If My.Computer.FileSystem.FileExists(Ziel) Then
             MsgBox("Dieses Programm wurde bereits hinzugefügt!", MsgBoxStyle.Exclamation, "Bereits Vorhanden")
             Exit Sub

@@ -6,7 +6,7 @@ Public Class Themaadd
         filedialog.Filter = "Bilder|*.png;*.jpeg;*.jpg" ' Filter für nur bilder
         filedialog.Title = "Wähle ein Icon für dein Thema" ' Titel
 
-        filedialog.InitialDirectory = "C:\ManagerPanel\Icons" '  Arbeitsverzeichnis
+        filedialog.InitialDirectory = HS.Root & "\Icons" '  Arbeitsverzeichnis
 
         If filedialog.ShowDialog = Windows.Forms.DialogResult.OK Then ' Wenn Sich auf öffnen geklickt wird
             Icon.Text = filedialog.FileName.ToString ' Schreib den Pfad in die Textbox
@@ -27,24 +27,24 @@ ErrorHandler:
 
         ' In Edit mode the folder is expected to exist, so only a new topic with an existing name
         ' is rejected.
-        If My.Computer.FileSystem.DirectoryExists("C:\ManagerPanel\Dir\" & Titel.Text) = True And HS.Modus.Text <> "Edit" Then
+        If My.Computer.FileSystem.DirectoryExists(HS.Root & "\Dir\" & Titel.Text) = True And HS.Modus.Text <> "Edit" Then
             MsgBox("Dieses Oberteama exestiert bereits!", vbExclamation, "Fehler") 'Oberteama exestiert Schon. Wird jedoch gecheckt ob es nur bearbeitet wird. Das heißt das es schon vorhanden ist
             Exit Sub
         End If
 
         ' Editing never creates or renames a folder.
         If HS.Modus.Text <> "Edit" Then
-            MkDir("C:\ManagerPanel\Dir\" & Titel.Text) ' erstellt den Ordner
+            MkDir(HS.Root & "\Dir\" & Titel.Text) ' erstellt den Ordner
         End If
 
-        If My.Computer.FileSystem.DirectoryExists("C:\ManagerPanel\UsedIcons\") = False Then
-            MkDir("C:\ManagerPanel\UsedIcons\") ' Benoetigter Ordner wird erzeugt
+        If My.Computer.FileSystem.DirectoryExists(HS.Root & "\UsedIcons\") = False Then
+            MkDir(HS.Root & "\UsedIcons\") ' Benoetigter Ordner wird erzeugt
         End If
 
         ' Copies only when a path was given and no icon is stored under this name yet, so editing
         ' keeps the earlier icon. The copy is named after the topic, without a file extension.
-        If My.Computer.FileSystem.FileExists("C:\ManagerPanel\UsedIcons\" & Titel.Text) = False And Icon.Text <> "" Then
-            My.Computer.FileSystem.CopyFile(Icon.Text, "C:\ManagerPanel\UsedIcons\" & Titel.Text, True) ' Wichtig fuer die spaetere Homescreen darstellung
+        If My.Computer.FileSystem.FileExists(HS.Root & "\UsedIcons\" & Titel.Text) = False And Icon.Text <> "" Then
+            My.Computer.FileSystem.CopyFile(Icon.Text, HS.Root & "\UsedIcons\" & Titel.Text, True) ' Wichtig fuer die spaetere Homescreen darstellung
         End If
 
         If HS.Modus.Text = "Edit" Then

@@ -14,10 +14,10 @@ Public Class Updater
             Dim objWshShell = CreateObject("WScript.Shell")
             Dim sh As Object
             sh = objWshShell.CreateShortcut(Desktop & "/ManagerPanel.lnk")
-            sh.TargetPath = ("C:\ManagerPanel\ManagerPanel.exe")
+            sh.TargetPath = (HS.Root & "\ManagerPanel.exe")
             sh.WindowStyle = 1
             sh.Arguments = "-Update"
-            sh.IconLocation = "C:\ManagerPanel\ManagerPanel.exe,0"
+            sh.IconLocation = HS.Root & "\ManagerPanel.exe,0"
             sh.WorkingDirectory = Desktop
             sh.Save()
         Catch ex As Exception
@@ -26,6 +26,8 @@ Public Class Updater
     End Sub
     Private Sub Updater_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
+        My.Computer.FileSystem.CreateDirectory(HS.Root & "\Dir") ' Die Ordner, die die Fenster auflisten
+        My.Computer.FileSystem.CreateDirectory(HS.Root & "\Progs")
     End Sub
     Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click
 
@@ -48,7 +50,7 @@ Public Class Updater
     End Function
     Public Sub downloadexe()
         Dim zipPath As String = "https://downloads.example/PCManagerPanel/master/ManagerPanel.exe"
-        Dim extractPath As String = "C:\ManagerPanel\ManagerPanel.exe"
+        Dim extractPath As String = HS.Root & "\ManagerPanel.exe"
         wc.DownloadFileAsync(New Uri(zipPath), extractPath)
         Threading.Thread.Sleep(3000)
     End Sub
@@ -63,7 +65,7 @@ Public Class Updater
         End Try
     End Function
     Public Sub Startprogramminfolder()
-        Dim sp As New ProcessStartInfo("C:\ManagerPanel\ManagerPanel.exe")
+        Dim sp As New ProcessStartInfo(HS.Root & "\ManagerPanel.exe")
         sp.WindowStyle = ProcessWindowStyle.Normal
         sp.Arguments = "-SendsByProg"
         Process.Start(sp)
@@ -105,14 +107,14 @@ Public Class Updater
         If checksender() = True Then
             Me.Hide()
             HS.Show()
-        ElseIf Application.StartupPath = "C:\ManagerPanel" Then
+        ElseIf Application.StartupPath = HS.Root Then
             Me.Hide()
             HS.Show()
         ElseIf Checkinternet() = False Then
             Me.Hide()
             HS.Show()
         Else
-            If My.Computer.FileSystem.FileExists("C:\ManagerPanel\ManagerPanel.exe") = False Then
+            If My.Computer.FileSystem.FileExists(HS.Root & "\ManagerPanel.exe") = False Then
                 Await Task.Run(AddressOf downloadexe)
 
                 While wc.IsBusy
