@@ -7,11 +7,12 @@ Imports System.Threading
 ''' </summary>
 Friend Module Ui
     Private Anker As Control
+    Private Fehler As Exception
     Private ReadOnly Antworten As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
     ''' <summary>Caption and text of each message box answered, in order.</summary>
     Public ReadOnly Meldungen As New List(Of String)
 
-    Sub New()
+    Private Sub Starten()
         Dim Bereit As New ManualResetEvent(False)
         Dim t As New Thread(Sub()
                                 Anker = New Control()
@@ -30,22 +31,25 @@ Friend Module Ui
 
     ''' <summary>Runs a test's steps on the UI thread; a fresh root folder is set first.</summary>
     Sub Run(Schritte As Action)
-        Dim Fehler As Exception = Nothing
+        Fehler = Nothing
+        If Anker Is Nothing Then Starten()
         Meldungen.Clear()
         Antworten.Clear()
         HS.Root = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(Path.Combine(HS.Root, "Dir"))
         Directory.CreateDirectory(Path.Combine(HS.Root, "Progs"))
-        Dim Lauf = Anker.BeginInvoke(Sub()
-                                         Try
-                                             Schritte()
-                                         Catch ex As Exception
-                                             Fehler = ex
-                                         End Try
-                                     End Sub)
+        Dim Lauf = Anker.BeginInvoke(Sub() Versuche(Schritte))
         Assert.True(Lauf.AsyncWaitHandle.WaitOne(60000), "Zeitlimit: ein Fenster blieb offen")
         If Fehler IsNot Nothing Then Throw New Exception(Fehler.Message, Fehler)
         Assert.Empty(Antworten)
+    End Sub
+
+    Private Sub Versuche(Schritte As Action)
+        Try
+            Schritte()
+        Catch ex As Exception
+            If Fehler Is Nothing Then Fehler = ex
+        End Try
     End Sub
 
     ''' <summary>When a window with this caption opens, Handlung answers it.</summary>
@@ -64,7 +68,10 @@ Friend Module Ui
             If f.Visible AndAlso f.Text = Antworten.Peek().Key Then
                 Dim Feld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 If Feld IsNot Nothing Then Meldungen.Add(f.Text & ": " & Feld.GetValue(f))
-                Antworten.Dequeue().Value.Invoke(f)
+                Dim Handlung = Antworten.Dequeue().Value
+                Dim Fenster = f
+                Anker.BeginInvoke(Sub() Versuche(Sub() Handlung(Fenster))) ' ein Timer läuft nicht ineinander
+
                 Exit Sub
             End If
         Next
@@ -80,5 +87,39 @@ Friend Module Ui
             If Klicke(c, Knopf) Then Return True
         Next
         Return False
+    End Function
+End Module
+
+''' <summary>The home screen as the program shows it, and what the tests read back.</summary>
+Friend Module Heim
+    ''' <summary>Shows the program's own HS on tab 0 with the topics of the current root.</summary>
+    Function Startseite() As HS
+        Dim Fenster = Global.ManagerPanel.My.MyProject.Forms.HS
+        Fenster.Show()
+        Fenster.TabControl1.SelectedIndex = 0
+        Fenster.Laden()
+        Return Fenster
+    End Function
+
+    ''' <summary>Opens a topic as a double click does.</summary>
+    Sub ÖffneThema(Fenster As HS, Thema As String)
+        Fenster.ListView1.FindItemWithText(Thema).Selected = True
+        GetType(ListView).GetMethod("OnItemActivate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Fenster.ListView1, {EventArgs.Empty})
+    End Sub
+
+    Function Lies(Datei As String, Abschnitt As String) As String
+        Dim Wert As New Text.StringBuilder(1024)
+        INIRead.Lesen(Abschnitt, "Wert", "", Wert, Wert.Capacity, Datei)
+        Return Wert.ToString()
+    End Function
+
+    ''' <summary>A small PNG file to pick as an icon.</summary>
+    Function Bild(Farbe As Color) As String
+        Dim Datei = Path.Combine(HS.Root, Path.GetRandomFileName() & ".png")
+        Using b As New Bitmap(4, 4)
+            b.SetPixel(0, 0, Farbe)
+            b.Save(Datei, Imaging.ImageFormat.Png)
+        End Using
+        Return Datei
     End Function
 End Module
