@@ -19,7 +19,7 @@ Public Class Programme
         clearen()
         progs = Getprogramms()
         If progs.Count = 0 Then
-            Exit Sub
+            Label2.Text = "Keine Einträge" ' nach dem Löschen des letzten Eintrags
         Else
             Designeinträge(progs)
         End If
