@@ -65,7 +65,7 @@ Public Class Updater
         End Try
     End Function
     Public Sub Startprogramminfolder()
-        Dim sp As New ProcessStartInfo(HS.Root & "\ManagerPanel.exe")
+        Dim sp As New ProcessStartInfo(IO.Path.Combine(HS.Root, "ManagerPanel.exe")) ' ein Prozess bekommt den Pfad, wie er ist
         sp.WindowStyle = ProcessWindowStyle.Normal
         sp.Arguments = "-SendsByProg"
         Process.Start(sp)

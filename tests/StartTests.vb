@@ -4,10 +4,7 @@ Public Class StartTests
     <Fact>
     Public Sub OfflineStartZeigtHS()
         Dim Heim = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Dim Start As New ProcessStartInfo("mono", """" & GetType(HS).Assembly.Location & """") With {.UseShellExecute = False}
-        Start.EnvironmentVariables("HOME") = Heim
-        Start.EnvironmentVariables("MONO_IOMAP") = "all"
-        Using Programm = Process.Start(Start)
+        Using Programm = UpdateTests.Starte("mono", GetType(HS).Assembly.Location, Heim)
             Try
                 Dim Fenster = ""
                 For i = 1 To 60
