@@ -99,6 +99,10 @@ Public Class Updater
 
     End Sub
     Private Async Sub wc_DownloadProgressChanged(sender As Object, e As Net.DownloadProgressChangedEventArgs) Handles wc.DownloadProgressChanged
+        If InvokeRequired Then ' Der Download meldet sich auf einem anderen Thread; gezeichnet wird auf dem eigenen
+            BeginInvoke(Sub() wc_DownloadProgressChanged(sender, e))
+            Exit Sub
+        End If
         ProgressBar1.Value = e.ProgressPercentage
         Me.Refresh()
         Await Task.Delay(10)
