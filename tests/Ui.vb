@@ -8,6 +8,7 @@ Imports System.Threading
 Friend Module Ui
     Private Anker As Control
     Private Fehler As Exception
+    Private Hängt As Boolean
     Private ReadOnly Antworten As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
     ''' <summary>Caption and text of each message box answered, in order.</summary>
     Public ReadOnly Meldungen As New List(Of String)
@@ -31,6 +32,7 @@ Friend Module Ui
 
     ''' <summary>Runs a test's steps on the UI thread; a fresh root folder is set first.</summary>
     Sub Run(Schritte As Action)
+        Assert.False(Hängt, "Ein früherer Test ließ ein Fenster offen")
         Fehler = Nothing
         If Anker Is Nothing Then Starten()
         Meldungen.Clear()
@@ -39,7 +41,8 @@ Friend Module Ui
         Directory.CreateDirectory(Path.Combine(HS.Root, "Dir"))
         Directory.CreateDirectory(Path.Combine(HS.Root, "Progs"))
         Dim Lauf = Anker.BeginInvoke(Sub() Versuche(Schritte))
-        Assert.True(Lauf.AsyncWaitHandle.WaitOne(60000), "Zeitlimit: ein Fenster blieb offen")
+        If Not Lauf.AsyncWaitHandle.WaitOne(30000) Then Hängt = True
+        Assert.False(Hängt, "Zeitlimit: ein Fenster blieb offen")
         If Fehler IsNot Nothing Then Throw New Exception(Fehler.Message, Fehler)
         Assert.Empty(Antworten)
     End Sub
