@@ -1,22 +1,37 @@
 Imports System.Text
 
 Public Class StartTests
+    ''' <summary>The visible windows named like HS.</summary>
+    Private Shared Function Fenster() As String()
+        Using Suche = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ^ManagerPanel$") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return Suche.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
+    End Function
+
     <Fact>
-    Public Sub OfflineStartZeigtHS()
+    Public Sub OfflineStartZeigtHSUndSchliessenBeendet()
         Dim Heim = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim Vorher = Fenster()
         Using Programm = UpdateTests.Starte("mono", GetType(HS).Assembly.Location, Heim)
             Try
-                Dim Fenster = ""
+                Dim Neu As String = Nothing
                 For i = 1 To 60
                     Threading.Thread.Sleep(500)
-                    Dim Suche = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name ^ManagerPanel$") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                    Fenster = Suche.StandardOutput.ReadToEnd().Trim()
-                    If Fenster <> "" Then Exit For
+                    Neu = Fenster().Except(Vorher).FirstOrDefault()
+                    If Neu IsNot Nothing Then Exit For
                 Next
-                Assert.NotEqual("", Fenster)
+                Assert.NotNull(Neu)
                 Assert.True(Directory.Exists(Path.Combine(Heim, "ManagerPanel", "Progs")))
+                Using Fensterverwaltung = Process.Start("openbox") ' schließt HS, wie ein Klick aufs X
+                    For i = 1 To 20
+                        Process.Start("wmctrl", "-i -c " & Neu).WaitForExit()
+                        If Programm.WaitForExit(500) Then Exit For
+                    Next
+                    Fensterverwaltung.Kill()
+                End Using
+                Assert.True(Programm.HasExited)
             Finally
-                Programm.Kill()
+                If Not Programm.HasExited Then Programm.Kill()
             End Try
         End Using
     End Sub
