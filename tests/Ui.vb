@@ -74,7 +74,6 @@ Friend Module Ui
                 Dim Handlung = Antworten.Dequeue().Value
                 Dim Fenster = f
                 Anker.BeginInvoke(Sub() Versuche(Sub() Handlung(Fenster))) ' ein Timer läuft nicht ineinander
-
                 Exit Sub
             End If
         Next
