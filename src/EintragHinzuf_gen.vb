@@ -41,7 +41,7 @@ TryAgain:
             Exit Sub
         End If
         If My.Computer.FileSystem.DirectoryExists(HS.Root & "\Dir\" & Überpunkt.Text) = False Then 'wenn das Überthema nicht eistiert muss es erstellt werden.
-            If MsgBox("Dieser Überpunkt existiert noch nicht! Willst du ihn jetzt erstellen?", vbCritical + vbYesNo + vbQuestion, "Verzeichnisfehler") = vbYes Then
+            If MsgBox("Dieser Überpunkt existiert noch nicht! Willst du ihn jetzt erstellen?", vbYesNo + vbQuestion, "Verzeichnisfehler") = vbYes Then
                 Themaadd.Titel.Text = Überpunkt.Text
                 Themaadd.ShowDialog()
                 GoTo TryAgain
@@ -49,15 +49,15 @@ TryAgain:
                 Exit Sub
             End If
         End If
-        ' The duplicate check runs only when not editing. It compares file names as exact strings
-        ' against the title plus ".ini".
+        ' The duplicate check runs only when not editing. It compares file names with the title plus
+        ' ".ini" regardless of letter case, as the file system does.
         If (HS.Modus.Text) <> "Edit" Then 'Wenn man was verändert soll es sich doch oder?
             Dim di As New IO.DirectoryInfo(HS.Root & "\Dir\" & Überpunkt.Text)
             Dim diar1 As IO.FileInfo() = di.GetFiles()
             Dim dra As IO.FileInfo
 
             For Each dra In diar1
-                If dra.Name = Titel.Text & ".ini" Then  ' Überprüfen ob es schon ein eintrag mit dem Titel gibt
+                If String.Equals(dra.Name, Titel.Text & ".ini", StringComparison.OrdinalIgnoreCase) Then  ' Überprüfen ob es schon ein eintrag mit dem Titel gibt
                     MsgBox("Dieser Eintrag gibt es bereits!", vbExclamation, "Fehler")
                     Exit Sub
                 End If

@@ -86,16 +86,18 @@ Public Class Programme
         Label2.Text = items.Count & " Einträge"
     End Sub
     ''' <summary>
-    ''' Removes controls named Bild0 to Bild50 and Eintrag0 to Eintrag50, the names Designeinträge
-    ''' gives.
+    ''' Removes and disposes the controls named Bild0, Bild1, ... and Eintrag0, Eintrag1, ..., the
+    ''' names Designeinträge gives.
     ''' </summary>
     Public Sub clearen()
-        For i As Integer = 0 To 50
+        For i As Integer = 0 To Panel1.Controls.Count
             Try
                 Dim treffer As Control() = Panel1.Controls.Find("Bild" & i, True)
                 If treffer.Length > 0 AndAlso TypeOf treffer(0) Is PictureBox Then
                     Dim pb As PictureBox = DirectCast(treffer(0), PictureBox)
                     Panel1.Controls.Remove(pb)
+                    pb.Image.Dispose()
+                    pb.Dispose()
                 End If
             Catch ex As Exception
 
@@ -105,6 +107,7 @@ Public Class Programme
                 If treffer.Length > 0 AndAlso TypeOf treffer(0) Is Label Then
                     Dim lbl As Label = DirectCast(treffer(0), Label)
                     Panel1.Controls.Remove(lbl)
+                    lbl.Dispose()
                 End If
             Catch ex As Exception
 
@@ -136,7 +139,10 @@ Public Class Programme
             MsgBox("Dieses Programm wurde bereits hinzugefügt!", MsgBoxStyle.Exclamation, "Bereits Vorhanden")
             Exit Sub
         End If
-        INIsave.WritePrivateProfileString("Pfad", "Wert", Datei, Ziel)
+        If INIsave.WritePrivateProfileString("Pfad", "Wert", Datei, Ziel) = 0 Then
+            MsgBox("Programm konnte nicht gespeichert werden!", MsgBoxStyle.Exclamation, "Fehler")
+            Exit Sub
+        End If
         INIsave.WritePrivateProfileString("Name", "Wert", Name, Ziel)
         Loadprograms()
         MsgBox("Programm wurde hinzugefügt", MsgBoxStyle.Information, "Erfolg")

@@ -77,8 +77,8 @@ Public Class Updater
     Public Async Sub Update()
         Try
             Dim version As String = "https://downloads.example/PCManagerPanel/master/Version"
-            Dim NeedNewVersion As Integer = wc.DownloadString(New Uri(version))
-            Dim CurrentVersion As Integer = Application.ProductVersion
+            Dim NeedNewVersion As Version = Versionsnummer(wc.DownloadString(New Uri(version)))
+            Dim CurrentVersion As Version = Versionsnummer(Application.ProductVersion)
             Dim GotoUpdate As Boolean = Nothing
             If NeedNewVersion > CurrentVersion Then
                 GotoUpdate = True
@@ -93,11 +93,22 @@ Public Class Updater
             While wc.IsBusy
             End While
         Catch
+            HS.showerror(Err.Description, Err.Erl, Err.LastDllError, Err.Number, Err.Source, Err.GetException.ToString, Err.HelpFile)
+            Me.Hide() ' weiter wie ohne Internet
+            HS.Show()
             Exit Sub
         End Try
         Startprogramminfolder()
 
     End Sub
+    ''' <summary>Reads "2" as well as "1.0.0.0"; missing parts count as 0.</summary>
+    Private Function Versionsnummer(Text As String) As Version
+        Text = Text.Trim()
+        Do While Text.Split("."c).Length < 4
+            Text &= ".0"
+        Loop
+        Return New Version(Text)
+    End Function
     Private Async Sub wc_DownloadProgressChanged(sender As Object, e As Net.DownloadProgressChangedEventArgs) Handles wc.DownloadProgressChanged
         If InvokeRequired Then ' Der Download meldet sich auf einem anderen Thread; gezeichnet wird auf dem eigenen
             BeginInvoke(Sub() wc_DownloadProgressChanged(sender, e))

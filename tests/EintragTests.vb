@@ -38,10 +38,11 @@ Public Class EintragTests
     Public Sub FehlendesThemaAnlegenDannDoppeltenTitelAblehnen()
         Ui.Run(Sub()
                    Dim Fenster = Startseite()
+                   Dim Titel = "Seite"
                    Dim Ausfüllen = Sub(f As Form)
                                        With DirectCast(f, EintragHinzufügen)
                                            .Überpunkt.Text = "Neu"
-                                           .Titel.Text = "Seite"
+                                           .Titel.Text = Titel
                                            .Pfad.Text = "www.example.org"
                                            .RadioButton1.Checked = True
                                        End With
@@ -54,10 +55,12 @@ Public Class EintragTests
                    Antworte("erfolgreich", "OK")
                    Fenster.Button2.PerformClick()
                    Assert.Equal("weblink", Lies(HS.Root & "/Dir/Neu/Seite.ini", "Filart"))
+                   Titel = "seite" ' nur anders geschrieben
                    Antworte(Eintragsfenster, Ausfüllen)
                    Antworte("Fehler", "OK")
                    Antworte(Eintragsfenster, Sub(f) f.Close())
                    Fenster.Button2.PerformClick()
+                   Assert.Equal({"Seite.ini"}, New DirectoryInfo(HS.Root & "/Dir/Neu").GetFiles().Select(Function(d) d.Name))
                    Assert.Equal({"Verzeichnisfehler: Dieser Überpunkt existiert noch nicht! Willst du ihn jetzt erstellen?",
                                  "Erfolg: Oberteama wurde erstellt!", "erfolgreich: Eintrag erfolgreich gespeichert!",
                                  "Fehler: Dieser Eintrag gibt es bereits!"}, Meldungen)

@@ -19,7 +19,7 @@ Public Class UpdateTests
             File.Copy(Datei, Path.Combine(Wurzel, Path.GetFileName(Datei))) ' alles außer der exe
         Next
         Dim Skript = Path.Combine(Path.GetDirectoryName(Programm), "..", "..", "..", "..", "stubs", "download-server.sh")
-        Using Server = Starte("bash", Skript & " 2 " & Programm, Heim)
+        Using Server = Starte("bash", Skript & " 2.0.0.0 " & Programm, Heim)
             Try
                 For i = 1 To 120
                     Try
@@ -46,5 +46,17 @@ Public Class UpdateTests
                 Process.Start("pkill", "-f " & Path.Combine(Wurzel, "ManagerPanel.exe"))
             End Try
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub UpdateFehlerWirdGemeldetUndZeigtHS()
+        Ui.Run(Sub()
+                   Dim Fenster = Global.ManagerPanel.My.MyProject.Forms
+                   Fenster.HS.Hide()
+                   Antworte("Fehler", "OK")
+                   Fenster.Updater.Update() ' ohne den Server ist downloads.example nicht zu erreichen
+                   Assert.True(Fenster.HS.Visible)
+                   Assert.Contains("WebException", Meldungen(0))
+               End Sub)
     End Sub
 End Class
