@@ -44,7 +44,7 @@ Partial Class EintragHinzufügen
         Me.Label12 = New System.Windows.Forms.Label()
         Me.Minimizefile = New System.Windows.Forms.CheckBox()
         Me.Label13 = New System.Windows.Forms.Label()
-        Me.Atostarttodo = New System.Windows.Forms.CheckBox()
+        Me.Autostart = New System.Windows.Forms.CheckBox()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Privateinsert = New System.Windows.Forms.CheckBox()
         Me.Label14 = New System.Windows.Forms.Label()
@@ -289,17 +289,17 @@ Partial Class EintragHinzufügen
         Me.Label13.TabIndex = 29
         Me.Label13.Text = "Autostart:"
         '
-        'Atostarttodo
+        'Autostart
         '
-        Me.Atostarttodo.AutoSize = True
-        Me.Atostarttodo.Font = New System.Drawing.Font("Nova Flat", 12.0!)
-        Me.Atostarttodo.ForeColor = System.Drawing.Color.DarkCyan
-        Me.Atostarttodo.Location = New System.Drawing.Point(104, 436)
-        Me.Atostarttodo.Name = "Atostarttodo"
-        Me.Atostarttodo.Size = New System.Drawing.Size(236, 23)
-        Me.Atostarttodo.TabIndex = 30
-        Me.Atostarttodo.Text = "Beim Computerstart öffnen"
-        Me.Atostarttodo.UseVisualStyleBackColor = True
+        Me.Autostart.AutoSize = True
+        Me.Autostart.Font = New System.Drawing.Font("Nova Flat", 12.0!)
+        Me.Autostart.ForeColor = System.Drawing.Color.DarkCyan
+        Me.Autostart.Location = New System.Drawing.Point(104, 436)
+        Me.Autostart.Name = "Autostart"
+        Me.Autostart.Size = New System.Drawing.Size(236, 23)
+        Me.Autostart.TabIndex = 30
+        Me.Autostart.Text = "Beim Computerstart öffnen"
+        Me.Autostart.UseVisualStyleBackColor = True
         '
         'Button1
         '
@@ -396,7 +396,7 @@ Partial Class EintragHinzufügen
         Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.Label15)
         Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.Atostarttodo)
+        Me.Controls.Add(Me.Autostart)
         Me.Controls.Add(Me.Label13)
         Me.Controls.Add(Me.Minimizefile)
         Me.Controls.Add(Me.Label12)
@@ -451,7 +451,7 @@ Partial Class EintragHinzufügen
     Friend WithEvents Label12 As Label
     Friend WithEvents Minimizefile As CheckBox
     Friend WithEvents Label13 As Label
-    Friend WithEvents Atostarttodo As CheckBox
+    Friend WithEvents Autostart As CheckBox
     Friend WithEvents Button1 As Button
     Friend WithEvents Privateinsert As CheckBox
     Friend WithEvents Label14 As Label

@@ -11,9 +11,9 @@ Public Class EintragHinzufügen
             Überpunkt.Items.Add(dra.Name)
         Next
         ' Only files whose extension is exactly ".ini" are offered as helper programs.
-        For Each deinBild As String In Directory.GetFiles(HS.Root & "\Progs\")
-            If Path.GetExtension(deinBild) = ".ini" Then
-                StartProgramm.Items.Add(Path.GetFileNameWithoutExtension(deinBild))
+        For Each Datei As String In Directory.GetFiles(HS.Root & "\Progs\")
+            If Path.GetExtension(Datei) = ".ini" Then
+                StartProgramm.Items.Add(Path.GetFileNameWithoutExtension(Datei))
             End If
         Next
         ' The topic is preset only on tab index 1 when Pfadanzeige starts with "/". That slash is
@@ -36,7 +36,7 @@ ErrorHandler:
 ' After Themaadd closes, every check runs again from here, so the new topic folder is looked up
 ' once more. If it still does not exist, the question is asked again.
 TryAgain:
-        If Hide() = False Then
+        If PflichtfelderAusgefüllt() = False Then
             MsgBox("Bitte fülle alle Felder aus!", vbExclamation, "Fehler")
             Exit Sub
         End If
@@ -69,10 +69,10 @@ ErrorHandler:
         HS.showerror(Err.Description, Err.Erl, Err.LastDllError, Err.Number, Err.Source, Err.GetException.ToString, Err.HelpFile)
     End Sub
     ''' <summary>
-    ''' Inside this form, Hide() runs this check. It returns False when no kind is chosen or when
-    ''' the title, topic or path is empty. The description may stay empty.
+    ''' Returns False when no kind is chosen or when the title, topic or path is empty. The
+    ''' description may stay empty.
     ''' </summary>
-    Function Hide() As Boolean ' Überprüfen ob alle pflichtfelder ausgefüllt sind
+    Function PflichtfelderAusgefüllt() As Boolean ' Überprüfen ob alle pflichtfelder ausgefüllt sind
         If RadioButton1.Checked = False And RadioButton2.Checked = False And RadioButton3.Checked = False Then Return False
         If Titel.Text = "" Then Return False
         If Überpunkt.Text = "" Then Return False
@@ -102,7 +102,7 @@ ErrorHandler:
         INIsave.WritePrivateProfileString("Filart", "Wert", kategorie, Path)
         ' The checkbox Booleans are written as the text "True" or "False".
         INIsave.WritePrivateProfileString("Startinfo", "Wert", Minimizefile.Checked, Path)
-        INIsave.WritePrivateProfileString("Autostart", "Wert", Atostarttodo.Checked, Path)
+        INIsave.WritePrivateProfileString("Autostart", "Wert", Autostart.Checked, Path)
         INIsave.WritePrivateProfileString("Privat", "Wert", Privateinsert.Checked, Path)
         INIsave.WritePrivateProfileString("Path", "Wert", Pfad.Text, Path)
         ' SProg stores the "Pfad" value read from the helper's own INI file, not the helper's

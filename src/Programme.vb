@@ -6,7 +6,7 @@ Public Class Programme
     Private xText As Integer = 51
     Private yText As Integer = 13
     Private xBild As Integer = 30
-    Private YBild As Integer = 12
+    Private yBild As Integer = 12
     Const Addwert As Integer = 25
 #End Region
 
@@ -65,7 +65,7 @@ Public Class Programme
             End Try
             Try
                 Dim picBox As New PictureBox
-                picBox.Location = New Point(xBild, YBild + i * Addwert)
+                picBox.Location = New Point(xBild, yBild + i * Addwert)
                 picBox.Name = "Bild" & i
                 picBox.Size = New Size(20, 20)
                 picBox.TabIndex = 0

@@ -5,7 +5,7 @@ Imports System.Runtime.CompilerServices
 Public Class Updater
     Private WithEvents wc As New WebClient
 
-    Public Sub Destopshortcut()
+    Public Sub Desktopshortcut()
         Dim Desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
         Try
             If My.Computer.FileSystem.FileExists(Desktop & "/ManagerPanel.lnk") Then
@@ -49,9 +49,9 @@ Public Class Updater
         Return False
     End Function
     Public Sub downloadexe()
-        Dim zipPath As String = "https://downloads.example/PCManagerPanel/master/ManagerPanel.exe"
-        Dim extractPath As String = HS.Root & "\ManagerPanel.exe"
-        wc.DownloadFileAsync(New Uri(zipPath), extractPath)
+        Dim exeUrl As String = "https://downloads.example/PCManagerPanel/master/ManagerPanel.exe"
+        Dim exePath As String = HS.Root & "\ManagerPanel.exe"
+        wc.DownloadFileAsync(New Uri(exeUrl), exePath)
         Threading.Thread.Sleep(3000)
     End Sub
     Public Function Checkinternet() As Boolean
@@ -76,8 +76,8 @@ Public Class Updater
     End Sub
     Public Async Sub Update()
         Try
-            Dim version As String = "https://downloads.example/PCManagerPanel/master/Version"
-            Dim NeedNewVersion As Version = Versionsnummer(wc.DownloadString(New Uri(version)))
+            Dim versionUrl As String = "https://downloads.example/PCManagerPanel/master/Version"
+            Dim NeedNewVersion As Version = Versionsnummer(wc.DownloadString(New Uri(versionUrl)))
             Dim CurrentVersion As Version = Versionsnummer(Application.ProductVersion)
             Dim GotoUpdate As Boolean = Nothing
             If NeedNewVersion > CurrentVersion Then
@@ -136,7 +136,7 @@ Public Class Updater
                 End While
             End If
             If Application.StartupPath <> Environment.GetFolderPath(Environment.SpecialFolder.Desktop) Then
-                Destopshortcut()
+                Desktopshortcut()
             End If
             Update()
         End If

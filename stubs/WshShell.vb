@@ -1,7 +1,7 @@
 Imports System.IO
 
 ' Stand-in for the Windows host object behind CreateObject("WScript.Shell") in
-' Updater.Destopshortcut: CreateShortcut gives a shortcut whose Save writes the values set on it
+' Updater.Desktopshortcut: CreateShortcut gives a shortcut whose Save writes the values set on it
 ' into the shortcut file, one "name=value" line each.
 <System.Runtime.InteropServices.ProgId("WScript.Shell")>
 Public Class WshShell
