@@ -127,7 +127,6 @@ ErrorHandler:
     Function Getprogstartpfad(ByVal Path As String) As String ' Inhalt einer ini Datei lesen
         Dim Pfad As StringBuilder = New StringBuilder(1024)
         INIRead.Lesen("Pfad", "Wert", "", Pfad, Pfad.Capacity, Path)
-        Dim kit As String = Pfad.ToString
         Return Pfad.ToString
     End Function
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -140,7 +139,7 @@ ErrorHandler:
             fdlg.Filter = "Alle Files|*"
             fdlg.Title = "Wähle ein Programm oder Datei"
             If fdlg.ShowDialog = DialogResult.OK Then
-                Return fdlg.FileName.ToString
+                Return fdlg.FileName
             End If
         ElseIf RadioButton2.Checked = True Then
             FolderBrowserDialog1.Description = "Wähle einen Ordner "
@@ -148,11 +147,9 @@ ErrorHandler:
                 Return FolderBrowserDialog1.SelectedPath
             End If
         ElseIf RadioButton1.Checked = True Then
-            Dim aw As String = "Gib eine Webadresse an"
-            Dim be As String = "Weblink"
-            Dim clo As String = "www."
-            Dim ergebnis = InputBox(aw, be, clo)
-            If ergebnis = "" Then ergebnis = clo
+            Dim Vorgabe As String = "www."
+            Dim ergebnis = InputBox("Gib eine Webadresse an", "Weblink", Vorgabe)
+            If ergebnis = "" Then ergebnis = Vorgabe
             Return ergebnis
         Else
             MsgBox("Wähle erst eine Option darunter!", vbExclamation, "Fehler")

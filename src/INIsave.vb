@@ -1,6 +1,3 @@
-Imports System.Runtime.InteropServices
-
-
 Module INIsave
     Public Declare Ansi Function WritePrivateProfileString Lib "kernel32" _
                             Alias "WritePrivateProfileStringA" (

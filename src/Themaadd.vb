@@ -9,7 +9,7 @@ Public Class Themaadd
         filedialog.InitialDirectory = HS.Root & "\Icons" '  Arbeitsverzeichnis
 
         If filedialog.ShowDialog = Windows.Forms.DialogResult.OK Then ' Wenn Sich auf öffnen geklickt wird
-            Icon.Text = filedialog.FileName.ToString ' Schreib den Pfad in die Textbox
+            Icon.Text = filedialog.FileName ' Schreib den Pfad in die Textbox
         End If
         Exit Sub
 ErrorHandler:

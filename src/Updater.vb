@@ -1,6 +1,5 @@
 Option Explicit On
 Imports System.Net
-Imports System.Runtime.CompilerServices
 
 Public Class Updater
     Private WithEvents wc As New WebClient
@@ -34,14 +33,12 @@ Public Class Updater
     End Sub
     Public Function checksender() As Boolean
         Dim StrArray() As String
-        StrArray = System.Environment.GetCommandLineArgs.ToArray
-        Dim bas As String
+        StrArray = System.Environment.GetCommandLineArgs
 
         If StrArray.Count - 1 < 1 Then
         Else
             For i As Integer = 1 To StrArray.Count - 1
-                bas = StrArray(i)
-                If bas = "-SendsByProg" Then
+                If StrArray(i) = "-SendsByProg" Then
                     Return True
                 End If
             Next
@@ -79,13 +76,7 @@ Public Class Updater
             Dim versionUrl As String = "https://downloads.example/PCManagerPanel/master/Version"
             Dim NeedNewVersion As Version = Versionsnummer(wc.DownloadString(New Uri(versionUrl)))
             Dim CurrentVersion As Version = Versionsnummer(Application.ProductVersion)
-            Dim GotoUpdate As Boolean = Nothing
-            If NeedNewVersion > CurrentVersion Then
-                GotoUpdate = True
-            Else
-                GotoUpdate = False
-            End If
-            If GotoUpdate = False Then
+            If NeedNewVersion <= CurrentVersion Then
                 Startprogramminfolder()
             End If
             Await Task.Run(AddressOf downloadexe)
